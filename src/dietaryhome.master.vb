@@ -21,6 +21,8 @@ Public Class Dietary_DietaryHome
             LoadTopMenu()
             LoadOutLets()
             genfun.CheckSession()
+            hdnNurseSelAll.Value = True
+            hdnIpPageFirstTimeLoad.Value = True
             FillHospitalInfo()
 
             LoadLeftReportMenu()
@@ -149,7 +151,7 @@ Public Class Dietary_DietaryHome
             dtmod = objmenu.GetModuleName("DT")
 
 
-            If dtmod.Rows.Count > 1 Then
+            If dtmod.Rows.Count > 0 Then
                 If Not IsDBNull(dtmod.Rows(0)("MODL_NAME")) Then
                     lblModuleTitle.InnerText = dtmod.Rows(0)("MODL_NAME")
                 End If

@@ -339,7 +339,7 @@ Namespace ASP
             Me.divNurseStationSel = ctrl
             ctrl.ID = "divNurseStationSel"
             CType(ctrl,System.Web.UI.IAttributeAccessor).SetAttribute("class", "LGShadow")
-            CType(ctrl,System.Web.UI.IAttributeAccessor).SetAttribute("style", "left: 9px; border-left-width: 2px;"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                        border-left-style: solid; border-left-color: #37A800; display: none; height: auto;"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                        display: none")
+            CType(ctrl,System.Web.UI.IAttributeAccessor).SetAttribute("style", "left: 9px; border-left-width: 2px;"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                        border-left-style: solid; border-left-color: #37A800; display: none; height: auto;"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                        ")
             Dim parser As System.Web.UI.IParserAccessor = CType(ctrl,System.Web.UI.IParserAccessor)
             parser.AddParsedSubObject(New System.Web.UI.LiteralControl(""& _ 
                         ControlChars.CrLf & "                    "))
@@ -624,9 +624,9 @@ Namespace ASP
             parameterContainer.Controls(14).RenderControl(__w)
             ' WriteUTF8ResourceString copies one slice of the shared string resource, given by
             ' offset and length. The last argument marks whether the slice is ASCII only. The
-            ' slices lie end to end: 0+651=651, 651+478=1129, 1129+303=1432, and so on up to
-            ' 56628+20070. Resizing one slice means moving every later offset.
-            Me.WriteUTF8ResourceString(__w, 0, 651, true)
+            ' slices lie end to end: 0+66=66, 66+107=173, 173+83=256, and so on up to
+            ' 6967+5653. Resizing one slice means moving every later offset.
+            Me.WriteUTF8ResourceString(__w, 0, 66, true)
             ' Session("UserRealName") must exist, because .ToString on a missing entry throws
             ' NullReferenceException and stops the render. IIf evaluates both branches, so
             ' UserName is read even when the real name is used. A blank or all-space real name
@@ -635,7 +635,7 @@ Namespace ASP
             __w.Write("</span><br />"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                                <span class=""TextNormal"">"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                                    ")
             ' The designation is shown in proper case, so "HEAD NURSE" becomes "Head Nurse".
             __w.Write(Global.Microsoft.VisualBasic.Strings.StrConv(CType(Me.Session("Designation"),String), Global.Microsoft.VisualBasic.VbStrConv.ProperCase, 0))
-            Me.WriteUTF8ResourceString(__w, 651, 478, true)
+            Me.WriteUTF8ResourceString(__w, 66, 107, true)
             ' This is the same name expression as above, written a second time into a later slice.
             ' Keep both expressions in step.
             __w.Write(Global.Microsoft.VisualBasic.Strings.StrConv(CType(Global.Microsoft.VisualBasic.Interaction.IIf((Me.Session("UserRealName").ToString.Trim.Length > 0),Me.Session("UserRealName"),Me.Session("UserName")),String), Global.Microsoft.VisualBasic.VbStrConv.ProperCase, 0))
@@ -658,7 +658,7 @@ Namespace ASP
             ' sits inside Updatepanel_Master1, so only a render of that panel refreshes it.
             ' Otherwise it shows the time of the last render.
             __w.Write(System.DateTime.Now.ToString("hh:mm tt", System.Globalization.CultureInfo.InvariantCulture))
-            Me.WriteUTF8ResourceString(__w, 1129, 303, true)
+            Me.WriteUTF8ResourceString(__w, 173, 83, true)
             parameterContainer.Controls(19).RenderControl(__w)
             __w.Write(""&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                ")
         End Sub
@@ -842,7 +842,7 @@ Namespace ASP
             parameterContainer.Controls(0).RenderControl(__w)
             __w.Write(""&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"    ")
             parameterContainer.Controls(1).RenderControl(__w)
-            Me.WriteUTF8ResourceString(__w, 1432, 378, true)
+            Me.WriteUTF8ResourceString(__w, 256, 152, true)
             parameterContainer.Controls(2).RenderControl(__w)
             __w.Write(""&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"        ")
             parameterContainer.Controls(3).RenderControl(__w)
@@ -876,7 +876,7 @@ Namespace ASP
             parameterContainer.Controls(15).RenderControl(__w)
             __w.Write(""&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"            </ul>"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"        </div>"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"    </div>"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"    <div id=""DivDashBoardInfo"" class=""LGShadow"">"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"        ")
             parameterContainer.Controls(16).RenderControl(__w)
-            Me.WriteUTF8ResourceString(__w, 1810, 832, true)
+            Me.WriteUTF8ResourceString(__w, 408, 109, true)
             parameterContainer.Controls(17).RenderControl(__w)
             __w.Write(""&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"    </div>"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"    <div id=""NursingStationSelect"" title=""Select Outlet"" style=""display: none"">"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"        <table width=""100%"">"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"            <tr>"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                <td width=""100%"">"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                    ")
             parameterContainer.Controls(18).RenderControl(__w)
@@ -908,7 +908,7 @@ Namespace ASP
         ''' holding form1.
         ''' </summary>
         Private Sub __Render__control1(ByVal __w As System.Web.UI.HtmlTextWriter, ByVal parameterContainer As System.Web.UI.Control)
-            Me.WriteUTF8ResourceString(__w, 2642, 991, false)
+            Me.WriteUTF8ResourceString(__w, 517, 3636, false)
             ' Each write of Session("OutletCode") lands inside a script string that the previous
             ' slice opened. For example, a code of A1 gives if ('A1'.length != 0) {
             ' $('#DdlOutLet').val('A1'. A missing session entry writes nothing, so the string
@@ -919,35 +919,35 @@ Namespace ASP
             ' The outlet code is written into the head script sixteen times during one render.
             ' Every one of these writes reads the same session key, so all of them show the value
             ' current at render time.
-            Me.WriteUTF8ResourceString(__w, 3633, 8061, true)
+            Me.WriteUTF8ResourceString(__w, 4153, 265, true)
             __w.Write(Me.Session("OutletCode"))
             __w.Write("';"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                if ('")
             __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 11694, 1001, true)
+            Me.WriteUTF8ResourceString(__w, 4418, 304, true)
             __w.Write(Me.Session("OutletCode"))
             __w.Write("';"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                if ('")
             __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 12695, 22045, true)
+            Me.WriteUTF8ResourceString(__w, 4722, 506, true)
             __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 34740, 6508, true)
+            Me.WriteUTF8ResourceString(__w, 5228, 396, true)
             __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 41248, 4412, true)
-            __w.Write(Me.Session("OutletCode"))
-            __w.Write("';"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                if ('")
-            __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 45660, 3142, true)
+            Me.WriteUTF8ResourceString(__w, 5624, 362, true)
             __w.Write(Me.Session("OutletCode"))
             __w.Write("';"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                if ('")
             __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 48802, 2456, true)
+            Me.WriteUTF8ResourceString(__w, 5986, 304, true)
+            __w.Write(Me.Session("OutletCode"))
+            __w.Write("';"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"                if ('")
+            __w.Write(Me.Session("OutletCode"))
+            Me.WriteUTF8ResourceString(__w, 6290, 410, true)
             __w.Write(Me.Session("OutletCode"))
             __w.Write("';"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"            if ('")
             __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 51258, 5370, true)
+            Me.WriteUTF8ResourceString(__w, 6700, 267, true)
             __w.Write(Me.Session("OutletCode"))
             __w.Write("';"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"            if ('")
             __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 56628, 20070, true)
+            Me.WriteUTF8ResourceString(__w, 6967, 5653, true)
             ' Everything before this point is head markup and script, so the content page's head
             ' content is placed after the master's script and before </head>.
             parameterContainer.Controls(0).RenderControl(__w)

@@ -1,0 +1,6 @@
+Namespace Cylaza.Sysatro.CAS.Core
+
+    Public Class SpecialityBLL
+    End Class
+
+End Namespace
