@@ -459,10 +459,10 @@ Public Class Dietary_DietaryHome
                 If Not docsetting.NsListSelect Then hdnNSCode.Value = "X"
                 If Not String.IsNullOrEmpty(hdnNurseStationSelClicked.Value) Then
 
-                    DivNurseStation.Attributes.Add("style", hdnNurseStationSelClicked.Value)
+                    divNurseStationSel.Attributes.Add("style", hdnNurseStationSelClicked.Value)
                     hdnNurseStationSelClicked.Value = ""
                 Else
-                    DivNurseStation.Attributes.Add("style", "display: none;")
+                    divNurseStationSel.Attributes.Add("style", "display: none;")
                 End If
 
             Else

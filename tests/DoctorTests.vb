@@ -55,6 +55,7 @@ Public Class DoctorTests
         Insert("doctorsettings", "D1", True)
         Dim browser As New Browser()
         Dim page As String = browser.SignIn()
+        Assert.Contains("<div id=""DivNurseStation"">", page)
         Assert.Contains("> Ward One</td><td data-nscode=N1 ", page)
         Assert.Contains("> Ward Three</td><td data-nscode=N3 ", page)
 

@@ -625,7 +625,7 @@ Namespace ASP
             ' WriteUTF8ResourceString copies one slice of the shared string resource, given by
             ' offset and length. The last argument marks whether the slice is ASCII only. The
             ' slices lie end to end: 0+66=66, 66+107=173, 173+83=256, and so on up to
-            ' 6967+5653. Resizing one slice means moving every later offset.
+            ' 6967+5934. Resizing one slice means moving every later offset.
             Me.WriteUTF8ResourceString(__w, 0, 66, true)
             ' Session("UserRealName") must exist, because .ToString on a missing entry throws
             ' NullReferenceException and stops the render. IIf evaluates both branches, so
@@ -947,7 +947,7 @@ Namespace ASP
             __w.Write(Me.Session("OutletCode"))
             __w.Write("';"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"            if ('")
             __w.Write(Me.Session("OutletCode"))
-            Me.WriteUTF8ResourceString(__w, 6967, 5653, true)
+            Me.WriteUTF8ResourceString(__w, 6967, 5934, true)
             ' Everything before this point is head markup and script, so the content page's head
             ' content is placed after the master's script and before </head>.
             parameterContainer.Controls(0).RenderControl(__w)
