@@ -1,4 +1,5 @@
 Imports System.Globalization
+Imports System.Text.RegularExpressions
 
 Public Class HeaderTests
 
@@ -44,10 +45,10 @@ Public Class HeaderTests
         Reset(False)
         Dim logBefore As Integer = Browser.ErrorLog().Length
         Dim page As String = New Browser().SignIn()
-        Assert.Contains("ShowError('Error','Failed to Load FillHospitalInfo.');", page)
+        Assert.Single(Regex.Matches(page, Regex.Escape("ShowError('Error','Failed to Load FillHospitalInfo.');")))
         Assert.Contains("function ShowError(title, message)", page)
         Assert.Contains("id=""AlertBox""", page)
-        Assert.Contains("Method : FillHospitalInfo", Browser.ErrorLog().Substring(logBefore))
+        Assert.Single(Regex.Matches(Browser.ErrorLog().Substring(logBefore), "Method : FillHospitalInfo"))
     End Sub
 
     <Fact>

@@ -79,6 +79,16 @@ Namespace ASP
             End Set
         End Property
         
+        ''' <summary>
+        ''' The code-behind wires its handlers with Handles, so the host must not also call them by
+        ''' their names.
+        ''' </summary>
+        Protected Overrides ReadOnly Property SupportAutoEvents() As Boolean
+            Get
+                Return false
+            End Get
+        End Property
+        
         <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Private Function __BuildControlhead() As System.Web.UI.WebControls.ContentPlaceHolder
             Dim ctrl As System.Web.UI.WebControls.ContentPlaceHolder
