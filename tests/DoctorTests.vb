@@ -42,6 +42,21 @@ Public Class DoctorTests
     End Sub
 
     <Fact>
+    Public Sub DoctorsThatAreNotFoundShowTheirMessagesWithoutTheErrorBox()
+        Reset()
+        Dim browser As New Browser()
+        Dim logBefore As Integer = Browser.ErrorLog().Length
+        Dim page As String = browser.PostBack(browser.SignIn(), New Dictionary(Of String, String) From {{"hdnOPIP", "Ip"}}, False)
+        Assert.Equal("No Doctors Set for this user", Browser.Text(page, "lblDocName"))
+        Assert.DoesNotContain("ShowError('Error'", page)
+
+        Dim unknown As String = New Browser().SignIn(Browser.DefaultUser.Replace("DoCode=D1", "DoCode=DX"))
+        Assert.Equal("All", Browser.Text(unknown, "lblDocName"))
+        Assert.DoesNotContain("ShowError('Error'", unknown)
+        Assert.Equal(logBefore, Browser.ErrorLog().Length)
+    End Sub
+
+    <Fact>
     Public Sub NursingStationsFollowTheDoctor()
         Reset()
         Insert("outlet", "O1", "Main Kitchen", "D", "DT", 1)

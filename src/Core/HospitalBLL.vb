@@ -4,8 +4,8 @@ Namespace Cylaza.Sysatro.CAS.Core
 
     Public Class HospitalBLL
 
-        Public Function Retrieve(ByVal cri As Criteria) As List(Of HospitalDto)
-            Dim list As New List(Of HospitalDto)
+        Public Function Retrieve(ByVal cri As Criteria) As DtoList(Of HospitalDto)
+            Dim list As New DtoList(Of HospitalDto)
             For Each dr As DataRow In cri.Apply("SELECT * FROM hospital").Rows
                 Dim dto As New HospitalDto
                 dto.HospitalName = dr("HospitalName").ToString
