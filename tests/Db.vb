@@ -1,6 +1,3 @@
-Imports System.Configuration
-Imports Npgsql
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>The tests' own rows: each test empties the tables and writes what it needs.</summary>
@@ -10,15 +7,7 @@ Public Module Db
         "doctor", "userdoctor", "doctorsettings", "outlet", "nursestation", "doctornursestation", "dietaryparameter"}
 
     Public Sub Exec(ByVal sql As String, ByVal ParamArray values() As Object)
-        Using con As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("Dietary").ConnectionString)
-            con.Open()
-            Using cmd As New NpgsqlCommand(sql, con)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, If(values(i), DBNull.Value))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Call New ClassDbFunctions().GetDataTable(sql, values)
     End Sub
 
     Public Sub Insert(ByVal table As String, ByVal ParamArray values() As Object)
