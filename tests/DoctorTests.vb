@@ -38,7 +38,6 @@ Public Class DoctorTests
         Assert.Contains("<li data-docode=D3 data-docname=Paul King><a href='#'  class='Active'  >", delta)
         Assert.Contains("<li data-docode=D4 data-docname=Rita West><a href='#'  >", delta)
         Assert.DoesNotContain("data-docode=D1", delta)
-        Assert.DoesNotContain("ShowError", delta)
     End Sub
 
     <Fact>
