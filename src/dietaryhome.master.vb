@@ -18,14 +18,14 @@ Public Class Dietary_DietaryHome
         End If
 
         If Not Page.IsPostBack Then
-            LoadTopMenu()
+            If Not LoadTopMenu() Then RunScript("ShowError('Error','Failed to Load Top Menu.');")
             LoadOutLets()
             genfun.CheckSession()
             hdnNurseSelAll.Value = True
             hdnIpPageFirstTimeLoad.Value = True
             FillHospitalInfo()
 
-            LoadLeftReportMenu()
+            If Not LoadLeftReportMenu() Then RunScript("ShowError('Error','Failed to Load Report Menu.');")
             LoadNS()
             hdnDocSelClicked.Value = ""
             hdnDocSelAll.Value = True
@@ -174,12 +174,14 @@ Public Class Dietary_DietaryHome
                 If Len(hdnDocCodeTemp.Value) > 0 Then
                     cri.Clear()
                     cri.Add("DoCode", "like", hdnDocCodeTemp.Value)
-                    If objDoc.Retrieve(cri).Count > 0 Then
+                    Dim ipdocs As DtoList(Of DoctorDto) = objDoc.Retrieve(cri)
+                    If ipdocs.Count > 1 Then
                         lblDocName.InnerText = "Selected Doctor"
                         lblDocQualification.InnerText = ""
                         lblDocMobile.InnerText = ""
-                        lblDocSpeciality.InnerText = StrConv(objDocDto.Speciality, VbStrConv.ProperCase)
-                    ElseIf objDoc.Retrieve(cri).Count = 1 Then
+                        lblDocSpeciality.InnerText = ""
+                    ElseIf ipdocs.Count = 1 Then
+                        objDocDto = ipdocs(0)
                         lblDocName.InnerText = objDocDto.Salutation & " " & StrConv(objDocDto.DocName, VbStrConv.ProperCase)
                         lblDocQualification.InnerText = objDocDto.DocQualification
                         lblDocMobile.InnerText = objDocDto.DocMobile
@@ -331,7 +333,7 @@ Public Class Dietary_DietaryHome
                             End If
                         End If
 
-                        docsetHtml += "<li data-docode=" & row("DO_CODE") & " data-docname=" & StrConv(Trim(row("DOC_NAME")), VbStrConv.ProperCase) & "><a href='#' " & docstrSelected & " >" & row("DocSalutAlias") & " " & StrConv(Trim(row("DOC_NAME")), VbStrConv.ProperCase) & "<input type='checkbox' " & ChkdocstrSelected & " " & docstrSelected & " style='float: right;margin-right: 19px;top: 3px;border-style: none;display:none'/></a></li>"
+                        docsetHtml += "<li data-docode=" & row("DO_CODE") & " data-docname='" & HttpUtility.HtmlAttributeEncode(StrConv(Trim(row("DOC_NAME")), VbStrConv.ProperCase)) & "'><a href='#' " & docstrSelected & " >" & HttpUtility.HtmlEncode(row("DocSalutAlias") & " " & StrConv(Trim(row("DOC_NAME")), VbStrConv.ProperCase)) & "<input type='checkbox' " & ChkdocstrSelected & " " & docstrSelected & " style='float: right;margin-right: 19px;top: 3px;border-style: none;display:none'/></a></li>"
                     Next
                     If hdnIpPageFirstTimeLoad.Value Then hdnIpPageFirstTimeLoad.Value = False
                     docsetHtml += "</ul>"
@@ -370,7 +372,7 @@ Public Class Dietary_DietaryHome
                             docstrSelected = ""
                         End If
 
-                        docsetHtml += "<li data-docode=" & row("DO_CODE") & "><a href='#' " & docstrSelected & " >" & row("DocSalutAlias") & " " & StrConv(Trim(row("DOC_NAME")), VbStrConv.ProperCase) & "</a></li>"
+                        docsetHtml += "<li data-docode=" & row("DO_CODE") & "><a href='#' " & docstrSelected & " >" & HttpUtility.HtmlEncode(row("DocSalutAlias") & " " & StrConv(Trim(row("DOC_NAME")), VbStrConv.ProperCase)) & "</a></li>"
                     Next
                     docsetHtml += "</ul>"
                     divDocSel.InnerHtml = docsetHtml
@@ -382,6 +384,7 @@ Public Class Dietary_DietaryHome
             End If
             docsetHtml = ""
             docstrSelected = ""
+            ChkdocstrSelected = ""
             dt.Clear()
 
             Dim objns As New NurseStationBLL
@@ -434,7 +437,7 @@ Public Class Dietary_DietaryHome
                         docstrSelected = ""
                         ChkdocstrSelected = ""
                         For ns As Integer = 0 To nscodeList.Length - 1
-                            If row("OutletNSCodeList").ToString.Contains(nscodeList(ns)) Then
+                            If Array.IndexOf(row("OutletNSCodeList").ToString.Split(","), nscodeList(ns)) > -1 Then
                                 docstrSelected = " class='Active' "
                                 ChkdocstrSelected = " checked='checked' "
                             End If
@@ -566,7 +569,10 @@ Public Class Dietary_DietaryHome
                 gid = dr("MenuGroupId")
 
             Next
-            If gid > 0 Then sbAccordianMenuItem.AppendLine("</article>")
+            If gid > 0 Then
+                sbAccordianMenuItem.AppendLine("</article>")
+                sbAccordianMenuItem.AppendLine("</div>")
+            End If
             If dt.Rows.Count > 0 Then
                 menuContainer.InnerHtml = sbAccordianMenuItem.ToString
             Else

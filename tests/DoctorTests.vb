@@ -34,9 +34,9 @@ Public Class DoctorTests
         Dim page As String = browser.SignIn()
         Dim delta As String = browser.PostBack(page, New Dictionary(Of String, String) From {{"hdnOPIP", "Ip"}, {"hdnDocCodeTemp", "D2,D3"}})
         Assert.Equal("Selected Doctor's", Browser.Text(delta, "lblDocName"))
-        Assert.Contains("<li data-docode=D2 data-docname=Anna Lee><a href='#'  class='Active'  >", delta)
-        Assert.Contains("<li data-docode=D3 data-docname=Paul King><a href='#'  class='Active'  >", delta)
-        Assert.Contains("<li data-docode=D4 data-docname=Rita West><a href='#'  >", delta)
+        Assert.Contains("<li data-docode=D2 data-docname='Anna Lee'><a href='#'  class='Active'  >", delta)
+        Assert.Contains("<li data-docode=D3 data-docname='Paul King'><a href='#'  class='Active'  >", delta)
+        Assert.Contains("<li data-docode=D4 data-docname='Rita West'><a href='#'  >", delta)
         Assert.DoesNotContain("data-docode=D1", delta)
     End Sub
 
