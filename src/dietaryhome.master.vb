@@ -67,8 +67,6 @@ Public Class Dietary_DietaryHome
             Dim hoBll As New HospitalBLL
             Dim hoDto As New HospitalDto
             Dim MultiHoBll As New MultiHospitalBLL
-            Dim objspecs As New SpecialityBLL
-            Dim objspecdto As New SpecialityDto
 
             Dim cri As New Criteria
             Dim dt As DataTable
@@ -161,7 +159,6 @@ Public Class Dietary_DietaryHome
 
             doccode = hdnDocCode.Value
             Dim objsetbll As New SettingsBLL
-            doccode = hdnDocCode.Value
 
             If doccode.Trim.Length > 0 Then
                 Session("DoCode") = doccode.Trim
@@ -322,7 +319,6 @@ Public Class Dietary_DietaryHome
                                 End If
                             Next
                         Else
-                            Dim d As String = hdnDocCodeTemp.Value
                             If hdnOPIP.Value = "Ip" And hdnIpPageFirstTimeLoad.Value Then
                                 docstrSelected = " class='Active' "
                                 ChkdocstrSelected = " checked='checked' "
@@ -598,7 +594,6 @@ Public Class Dietary_DietaryHome
         Dim objmrd As New MRDBLL
         Dim VerifyBtnRights As String
         VerifyBtnRights = objmrd.CheckVerifyRights(Session("HoCode"), Session("UserCode"), "MD", "MRDVF")
-        VerifyBtnRights = VerifyBtnRights
         Return VerifyBtnRights
     End Function
 
@@ -606,7 +601,6 @@ Public Class Dietary_DietaryHome
         Dim objdiary As New DiataryBLL
         Dim dtns As DataTable
         Dim cnt As Integer
-        Dim objdb As New ClassDbFunctions
         dtns = New DataTable
         Dim html As String = ""
         Try

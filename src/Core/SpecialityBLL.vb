@@ -1,6 +1,0 @@
-Namespace Cylaza.Sysatro.CAS.Core
-
-    Public Class SpecialityBLL
-    End Class
-
-End Namespace
