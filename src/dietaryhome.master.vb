@@ -11,8 +11,6 @@ Public Class Dietary_DietaryHome
     Dim _genFun As New GenFunction
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim genfun As New GenFunction
-
         If hidoutCode.Value <> "" Then
             Session("Outletcode") = hidoutCode.Value
         End If
@@ -20,7 +18,7 @@ Public Class Dietary_DietaryHome
         If Not Page.IsPostBack Then
             If Not LoadTopMenu() Then RunScript("ShowError('Error','Failed to Load Top Menu.');")
             LoadOutLets()
-            genfun.CheckSession()
+            _genFun.CheckSession()
             hdnNurseSelAll.Value = True
             hdnIpPageFirstTimeLoad.Value = True
             FillHospitalInfo()
@@ -579,8 +577,7 @@ Public Class Dietary_DietaryHome
 
             Return True
         Catch ex As Exception
-            Dim _genfun As New GenFunction
-            _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, , "")
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, , "")
 
             Return False
         End Try
@@ -626,8 +623,7 @@ Public Class Dietary_DietaryHome
                 divNurseStationSel.InnerHtml = html
             End If
         Catch ex As Exception
-            Dim _genfun As New GenFunction
-            _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, , "")
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, , "")
             RunScript("ShowError('Error','Failed to Load NS list.');")
         End Try
 
@@ -663,8 +659,7 @@ Public Class Dietary_DietaryHome
             End If
             Return True
         Catch ex As Exception
-            Dim _genfun As New GenFunction
-            _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, , "")
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, , "")
 
             Return False
         End Try
